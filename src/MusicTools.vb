@@ -554,6 +554,9 @@ Public Class MusicTools
         btn_ok.Enabled  = False '确认按钮设置灰色
         Panel3.Enabled  = False 'Panel3是设置拍的类型
         Panel4.Enabled  = True
+        If rbtn03.Checked Then
+            Panel5.Enabled    = True
+        End If
         Call resetBtnAbkcolor()
     End Sub
     '运行 （生成的编码既：已选阵列编号 + 长度用拍拆分） 编码1
@@ -572,28 +575,63 @@ Public Class MusicTools
             outputstring = ""
             Dim y, z, SName, displayname, paistr, paiarr, i, j, newArr
 
-            If rbtn01.Checked = True Or rbtn02.Checked = True Then
-                z               = 0          '定义长度值0，用于叠加经过每个新音符的运行长度
-                '取索引0的内容，检查并输出休止符
-                displayname     = displayinput.GetItemText(displayinput.Items(0))
+            z               = 0          '定义长度值0，用于叠加经过每个新音符的运行长度
+            '取索引0的内容，检查并输出休止符
+            displayname     = displayinput.GetItemText(displayinput.Items(0))
+            If displayname <> "" Then
+                paiarr      = Split(displayname, " ")   '拆成3元素一组的
+                ' Only items that split into exactly three space-separated fields (note,
+                ' beats, total time) are turned into output.
+                i           = UBound(paiarr) - LBound(paiarr) + 1
+                If i = 3 Then
+                    '钢琴、编钟按键表查编号，架子鼓直接用鼓号
+                    If (rbtn01.Checked) Then
+                        For j = 0 To 14
+                            ' The emitted number is the 1-based position of the note in the
+                            ' active array. For example, "1" on the piano is pinaoArr(7) and
+                            ' gives 8, while "1" on the bell is clockArr(3) and gives 4.
+                            If paiarr(0) = pinaoArr(j) Then '得到休止符index
+                                newArr      = j + 1
+                                Exit For
+                            End If
+                        Next j
+                    ElseIf (rbtn02.Checked) Then
+                        For j = 0 To 14
+                            If paiarr(0) = clockArr(j) Then
+                                newArr = j + 1
+                                Exit For
+                            End If
+                        Next j
+                    Else
+                        newArr = paiarr(0)
+                    End If
+                    ' The first item always starts at 500, and z begins there so that later
+                    ' start times build on it.
+                    paistr          = "{" & newArr & "," & "500" & "}"    '先是休止符的代码
+                    If outputstring = "" Then
+                        outputstring    = outputstring & paistr
+                    Else
+                        outputstring    = outputstring & "," & paistr
+                    End If
+                    z               = 500
+                End If
+            End If
+            '循环处理新内容，先+前面的长度+休止符
+            For y = 1 To displayinput.Items.Count - 1
+                displayname         = displayinput.GetItemText(displayinput.Items(y))
                 If displayname <> "" Then
-                    paiarr      = Split(displayname, " ")   '拆成3元素一组的
-                    ' Only items that split into exactly three space-separated fields (note,
-                    ' beats, total time) are turned into output.
-                    i           = UBound(paiarr) - LBound(paiarr) + 1
+                    paiarr          = Split(displayname, " ")   '拆成3元素一组的
+                    i               = UBound(paiarr) - LBound(paiarr) + 1
                     If i = 3 Then
-                        '只接受钢琴、编钟
                         If (rbtn01.Checked) Then
                             For j = 0 To 14
-                                ' The emitted number is the 1-based position of the note in the
-                                ' active array. For example, "1" on the piano is pinaoArr(7) and
-                                ' gives 8, while "1" on the bell is clockArr(3) and gives 4.
-                                If paiarr(0) = pinaoArr(j) Then '得到休止符index
-                                    newArr      = j + 1
+                                If paiarr(0) = pinaoArr(j) Then
+                                    newArr = j + 1
                                     Exit For
                                 End If
                             Next j
-                        Else
+                        End If
+                        If (rbtn02.Checked) Then
                             For j = 0 To 14
                                 If paiarr(0) = clockArr(j) Then
                                     newArr = j + 1
@@ -601,67 +639,32 @@ Public Class MusicTools
                                 End If
                             Next j
                         End If
-                        ' The first item always starts at 500, and z begins there so that later
-                        ' start times build on it.
-                        paistr          = "{" & newArr & "," & "500" & "}"    '先是休止符的代码
-                        If outputstring = "" Then
-                            outputstring    = outputstring & paistr
-                        Else
-                            outputstring    = outputstring & "," & paistr
+                        If (rbtn03.Checked) Then
+                            newArr = paiarr(0)
                         End If
-                        z               = 500
+                        '前一项的，拆成3元素一组的
+                        SName           = Split(displayinput.GetItemText(displayinput.Items(y - 1)), " ")
+                        ' An item whose note is "0" gets no entry. Its time is still added to
+                        ' z below, so it works as a rest that delays the next note.
+                        If paiarr(0) <> "0" Then
+                            'newArr 是休止符
+                            outputstring    = outputstring
+                            ' SName(2) is the previous item's total time as text. Adding it to
+                            ' the numeric z converts it, so the third field of every item must
+                            ' be a number.
+                            paistr          = "{" & newArr & "," & (SName(2) + z) & "}"
+                            If outputstring = "" Then
+                                outputstring = outputstring & paistr
+                            Else
+                                outputstring = outputstring & "," & paistr
+                            End If
+                        End If
+
+                        'newArr是本拍
+                        z               = z + SName(2)
                     End If
                 End If
-                '循环处理新内容，先+前面的长度+休止符
-                For y = 1 To displayinput.Items.Count - 1
-                    displayname         = displayinput.GetItemText(displayinput.Items(y))
-                    If displayname <> "" Then
-                        paiarr          = Split(displayname, " ")   '拆成3元素一组的
-                        i               = UBound(paiarr) - LBound(paiarr) + 1
-                        If i = 3 Then
-                            If (rbtn01.Checked) Then
-                                For j = 0 To 14
-                                    If paiarr(0) = pinaoArr(j) Then
-                                        newArr = j + 1
-                                        Exit For
-                                    End If
-                                Next j
-                            End If
-                            If (rbtn02.Checked) Then
-                                For j = 0 To 14
-                                    If paiarr(0) = clockArr(j) Then
-                                        newArr = j + 1
-                                        Exit For
-                                    End If
-                                Next j
-                            End If
-                            If (rbtn03.Checked) Then
-                                newArr = paiarr(0)
-                            End If
-                            '前一项的，拆成3元素一组的
-                            SName           = Split(displayinput.GetItemText(displayinput.Items(y - 1)), " ")
-                            ' An item whose note is "0" gets no entry. Its time is still added to
-                            ' z below, so it works as a rest that delays the next note.
-                            If paiarr(0) <> "0" Then
-                                'newArr 是休止符
-                                outputstring    = outputstring
-                                ' SName(2) is the previous item's total time as text. Adding it to
-                                ' the numeric z converts it, so the third field of every item must
-                                ' be a number.
-                                paistr          = "{" & newArr & "," & (SName(2) + z) & "}"
-                                If outputstring = "" Then
-                                    outputstring = outputstring & paistr
-                                Else
-                                    outputstring = outputstring & "," & paistr
-                                End If
-                            End If
-
-                            'newArr是本拍
-                            z               = z + SName(2)
-                        End If
-                    End If
-                Next y
-            End If
+            Next y
 
             ' The prefix equals the key count of the active pad: 8 drum buttons, or 15 note
             ' buttons.

@@ -1,0 +1,48 @@
+' Stand-in for Windows Script Host's WScript.Shell (COM, not on this machine): the members that
+' MusicTools calls. Registry values go through Microsoft.Win32.Registry, which Mono keeps per user.
+' There is no HTML Application host here either: Run plays the host's part for the .hta page that
+' BrowseForFile writes, showing a file picker and writing the chosen path (or "" when cancelled)
+' to the registry value that the page's RegWrite names. Any other command names a file, which is
+' handed to the system's opener, xdg-open, as Windows opens a file with the program set for it.
+Imports System.IO
+Imports System.Runtime.InteropServices
+Imports System.Text.RegularExpressions
+Imports Microsoft.Win32
+
+<ProgId("WScript.Shell")>
+Public Class WshShell
+
+    Public Function Run(ByVal command As String, Optional ByVal windowStyle As Integer = 1, _
+                        Optional ByVal waitOnReturn As Boolean = False) As Integer
+        If command.EndsWith(".hta", StringComparison.OrdinalIgnoreCase) Then
+            Dim target = Regex.Match(File.ReadAllText(LocalPath(command)), "RegWrite\('([^']+)'").Groups(1).Value.Replace("\\", "\")
+            Dim picked = ""
+            Using picker As New OpenFileDialog()
+                If picker.ShowDialog() = DialogResult.OK Then picked = picker.FileName
+            End Using
+            Dim cut = target.LastIndexOf("\")
+            Registry.SetValue(target.Substring(0, cut), target.Substring(cut + 1), picked)
+            Return 0
+        End If
+        Using opener = Process.Start("xdg-open", """" & LocalPath(command) & """")
+            If waitOnReturn Then
+                opener.WaitForExit()
+                Return opener.ExitCode
+            End If
+        End Using
+        Return 0
+    End Function
+
+    Public Function RegRead(ByVal name As String) As Object
+        Dim cut = name.LastIndexOf("\")
+        Return Registry.GetValue(name.Substring(0, cut), name.Substring(cut + 1), Nothing)
+    End Function
+
+    ' Only values under HKEY_CURRENT_USER are deleted.
+    Public Sub RegDelete(ByVal name As String)
+        Dim cut = name.LastIndexOf("\")
+        Using key = Registry.CurrentUser.OpenSubKey(name.Substring(0, cut).Replace("HKEY_CURRENT_USER\", ""), True)
+            If key IsNot Nothing Then key.DeleteValue(name.Substring(cut + 1), False)
+        End Using
+    End Sub
+End Class
