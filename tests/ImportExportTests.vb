@@ -2,14 +2,15 @@
 Public Class ImportExportTests
     Inherits FormTests
 
-    ' Clicks 导入 and answers the file picker as a user does: a path typed and Return pressed, or
-    ' Escape to cancel.
+    ' Clicks 导入 and answers the file picker, a form of its own, as a user does: the path typed in
+    ' the box that has the focus and Open pressed, or Cancel pressed when there is no path.
     Private Sub Import(ByVal form As Form, ByVal file As String)
-        Using answer As New Timer() With {.Interval = 700}
+        Using answer As New Timer() With {.Interval = 500}
             AddHandler answer.Tick, Sub()
                                         answer.Stop()
-                                        If file <> "" Then Xdotool("type", file)
-                                        Xdotool("key", If(file = "", "Escape", "Return"))
+                                        Dim picker = Application.OpenForms.Cast(Of Form)().Last()
+                                        picker.ActiveControl.Text = file
+                                        Press(picker, If(file = "", "Cancel", "Open"))
                                     End Sub
             answer.Start()
             Press(form, "导入")
@@ -68,8 +69,12 @@ Public Class ImportExportTests
                     If window <> "" Then Exit For
                     Threading.Thread.Sleep(100)
                 Next
-                Xdotool("windowsize", window, "1000", "700")
-                Xdotool("sleep", "1")
+                ' Widened to reach 导出, again until the program has taken the size.
+                For wait = 1 To 50
+                    Xdotool("windowsize", window, "1000", "700")
+                    Threading.Thread.Sleep(200)
+                    If Xdotool("getwindowgeometry", window).Contains("1000x700") Then Exit For
+                Next
                 Click("导出")
                 Threading.Thread.Sleep(500)
                 Assert.False(File.Exists(music))
