@@ -37,7 +37,8 @@ Public Class MusicTools
         objFile = Nothing
         ' Window style 0 hides the host window, and True waits for the page to close. Without the
         ' wait, the registry value would be read before it is written.
-        Wsh.Run(file, 0, True)
+        ' The path is quoted, as a folder name may hold a space.
+        Wsh.Run("""" & file & """", 0, True)
         BrowseForFile      = Wsh.RegRead("HKEY_CURRENT_USER\Volatile Environment\MsgResp")
         ' The value is removed after it is read, so the next call cannot pick up an old path.
         Wsh.RegDelete("HKEY_CURRENT_USER\Volatile Environment\MsgResp")
@@ -298,10 +299,10 @@ Public Class MusicTools
             ' In edit mode the selected item is replaced at the same position, and the list locked
             ' by btn_edit is unlocked again.
             If editmode = 1 Then
-                ' The index is taken before Remove, because removing the item changes
+                ' The index is taken before RemoveAt, because removing the item changes
                 ' SelectedIndex.
                 Dim temp = displayinput.SelectedIndex
-                displayinput.Items.Remove(displayinput.SelectedItem)
+                displayinput.Items.RemoveAt(temp)
                 displayinput.Items.Insert(temp, InsertStr) '除了在最后添加，还可以添加到指定行，倒数第二行是count-2
                 editmode = 0    '编辑模式关闭，如果下次是新加则改为0
                 displayinput.Enabled = True
@@ -456,7 +457,7 @@ Public Class MusicTools
         Delsel.BackColor = Color.Yellow
         ' Does nothing when the list is empty or nothing is selected.
         If Not (displayinput.Items.Count = 0) And Not (displayinput.SelectedIndex = -1) Then
-            displayinput.Items.Remove(displayinput.SelectedItem) '直接将所选项目移除，所选项自动递补
+            displayinput.Items.RemoveAt(displayinput.SelectedIndex) '直接将所选项目移除，所选项自动递补
         End If
 
         Delsel.BackColor = Color.Gainsboro
@@ -557,6 +558,9 @@ Public Class MusicTools
         If rbtn03.Checked Then
             Panel5.Enabled    = True
         End If
+        ' Cancel also ends an edit begun by btn_edit, so the next note is added again.
+        editmode        = 0
+        displayinput.Enabled = True
         Call resetBtnAbkcolor()
     End Sub
     '运行 （生成的编码既：已选阵列编号 + 长度用拍拆分） 编码1
@@ -606,12 +610,15 @@ Public Class MusicTools
                         newArr = paiarr(0)
                     End If
                     ' The first item always starts at 500, and z begins there so that later
-                    ' start times build on it.
+                    ' start times build on it. A first item "0" is a rest, as in the loop below:
+                    ' it gets no entry.
                     paistr          = "{" & newArr & "," & "500" & "}"    '先是休止符的代码
-                    If outputstring = "" Then
-                        outputstring    = outputstring & paistr
-                    Else
-                        outputstring    = outputstring & "," & paistr
+                    If paiarr(0) <> "0" Then
+                        If outputstring = "" Then
+                            outputstring    = outputstring & paistr
+                        Else
+                            outputstring    = outputstring & "," & paistr
+                        End If
                     End If
                     z               = 500
                 End If
@@ -740,9 +747,9 @@ Public Class MusicTools
         Dim linetime As Object = 0
         file = BrowseForFile()
         If file <> "" Then
-            ' The list is cleared as soon as a path comes back, before the extension is checked.
-            displayinput.Items.Clear()
+            ' The list is cleared only when a .txt file is picked.
             If Strings.Right(file, 4) = ".txt" Then
+                displayinput.Items.Clear()
                 FSO = CreateObject("scripting.filesystemobject")
                 txtStr = FSO.opentextfile(file, 1)
                 strArr = txtStr.readall
@@ -784,6 +791,7 @@ Public Class MusicTools
                                         t = 0
                                     Case Else
                                         '没有相应节拍符号的情况
+                                        t = 0
                                 End Select
                                 linetime = usrPai * t + linetime
                             Next i
@@ -820,7 +828,8 @@ Public Class MusicTools
             dynstatus.Text =  "输出文件到：" & p
             sh = CreateObject("wscript.shell")
             ' Opens the written file with the program Windows associates with it.
-            sh.run(p)
+            ' The path is quoted, as the program's folder name may hold a space.
+            sh.run("""" & p & """")
             sh = Nothing
         End If
     End Sub

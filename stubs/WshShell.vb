@@ -4,6 +4,7 @@
 ' BrowseForFile writes, showing a file picker and writing the chosen path (or "" when cancelled)
 ' to the registry value that the page's RegWrite names. Any other command names a file, which is
 ' handed to the system's opener, xdg-open, as Windows opens a file with the program set for it.
+' As on Windows, the file is the command line's first part, up to a space or within quotes.
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
@@ -14,8 +15,10 @@ Public Class WshShell
 
     Public Function Run(ByVal command As String, Optional ByVal windowStyle As Integer = 1, _
                         Optional ByVal waitOnReturn As Boolean = False) As Integer
-        If command.EndsWith(".hta", StringComparison.OrdinalIgnoreCase) Then
-            Dim target = Regex.Match(File.ReadAllText(LocalPath(command)), "RegWrite\('([^']+)'").Groups(1).Value.Replace("\\", "\")
+        Dim program = If(command.StartsWith(""""), command.Substring(1).Split(""""c)(0), command.Split(" "c)(0))
+        If Not File.Exists(LocalPath(program)) Then Throw New FileNotFoundException("The system cannot find the file specified.", program)
+        If program.EndsWith(".hta", StringComparison.OrdinalIgnoreCase) Then
+            Dim target = Regex.Match(File.ReadAllText(LocalPath(program)), "RegWrite\('([^']+)'").Groups(1).Value.Replace("\\", "\")
             Dim picked = ""
             Using picker As New OpenFileDialog()
                 If picker.ShowDialog() = DialogResult.OK Then picked = picker.FileName
@@ -24,7 +27,7 @@ Public Class WshShell
             Registry.SetValue(target.Substring(0, cut), target.Substring(cut + 1), picked)
             Return 0
         End If
-        Using opener = Process.Start("xdg-open", """" & LocalPath(command) & """")
+        Using opener = Process.Start("xdg-open", """" & LocalPath(program) & """")
             If waitOnReturn Then
                 opener.WaitForExit()
                 Return opener.ExitCode

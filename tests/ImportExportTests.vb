@@ -26,6 +26,8 @@ Public Class ImportExportTests
     <Fact>
     Public Sub J11_ImportLoadsTheTxtLinesWithTheirTimes()
         Dim file = Song("song.txt", "1 1" & vbCrLf & "5 1/2+1/4" & vbCrLf & "bad line here" & vbCrLf & vbCrLf & "H1 1/16" & vbCrLf)
+        ' The picker's page is written in the current folder, here one with a space in its name.
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "Music Tools")).FullName
         Using form = Start()
             Add(form, "7", "1拍")
             Import(form, file)
@@ -51,17 +53,26 @@ Public Class ImportExportTests
             Import(form, "")
             Assert.Equal({"7 1 1000"}, Items(form))
             Import(form, file)
-            Assert.Empty(Items(form))
+            Assert.Equal({"7 1 1000"}, Items(form))
         End Using
     End Sub
 
-    ' 导出 writes beside the running program, so the built MusicTools.exe itself is started.
+    ' 导出 writes beside the running program, so the built MusicTools.exe itself is started, from a
+    ' folder with a space in its name (a link to the build), and with an xdg-open that notes the file
+    ' it is handed.
     <Fact>
     Public Sub J12_ExportWritesTheItemsToMusicTxtBesideTheProgram()
-        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MusicTools.exe")
-        Dim music = Path.Combine(Path.GetDirectoryName(exe), "music.txt")
+        Dim folder = Path.Combine(Path.GetTempPath(), "MusicTools build")
+        Process.Start("ln", "-sfn """ & AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & """ """ & folder & """").WaitForExit()
+        Dim music = Path.Combine(folder, "music.txt")
+        Dim opened = Path.Combine(folder, "xdg-open.log")
         File.Delete(music)
-        Using program = Process.Start("mono", """" & exe & """")
+        File.Delete(opened)
+        File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > ""$0.log""" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(folder, "xdg-open") & """").WaitForExit()
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(folder, "MusicTools.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("PATH") = folder & ":" & start.EnvironmentVariables("PATH")
+        Using program = Process.Start(start)
             Try
                 Dim window = ""
                 For wait = 1 To 200
@@ -86,8 +97,13 @@ Public Class ImportExportTests
                     Threading.Thread.Sleep(100)
                 Next
                 Assert.Equal({"5 1 1000", "H1 1/2 500"}, File.ReadAllLines(music))
+                For wait = 1 To 50
+                    If File.Exists(opened) Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                Assert.Equal(music, File.ReadAllText(opened).Trim())
             Finally
-                program.Kill()
+                If Not program.HasExited Then program.Kill()
             End Try
         End Using
     End Sub

@@ -93,18 +93,27 @@ Public Class JobTests
             Dim list = CType(Find(form, "displayinput"), ListBox)
             Add(form, "1", "1拍")
             Add(form, "2", "1拍")
+            Add(form, "1", "1拍")
             Add(form, "3", "1拍")
             list.SelectedIndex = -1
             Press(form, "编辑")
             Assert.True(list.Enabled)
-            list.SelectedIndex = 1
+            list.SelectedIndex = 2
             Press(form, "编辑")
             Assert.False(list.Enabled)
             Add(form, "7", "1/4拍")
-            Assert.Equal({"1 1 1000", "7 1/4 250", "3 1 1000"}, Items(form))
+            Assert.Equal({"1 1 1000", "2 1 1000", "7 1/4 250", "3 1 1000"}, Items(form))
             Assert.True(list.Enabled)
             Add(form, "4", "1拍")
             Assert.Equal("4 1 1000", Items(form).Last())
+            ' 取消 ends the edit: the item stays and the next note is added at the end.
+            list.SelectedIndex = 0
+            Press(form, "编辑")
+            Press(form, "5")
+            Press(form, "取消")
+            Assert.True(list.Enabled)
+            Add(form, "6", "1拍")
+            Assert.Equal({"1 1 1000", "2 1 1000", "7 1/4 250", "3 1 1000", "4 1 1000", "6 1 1000"}, Items(form))
         End Using
     End Sub
 
@@ -114,12 +123,13 @@ Public Class JobTests
             Dim list = CType(Find(form, "displayinput"), ListBox)
             Add(form, "1", "1拍")
             Add(form, "2", "1拍")
+            Add(form, "1", "1拍")
             list.SelectedIndex = -1
             Press(form, "删除")
-            Assert.Equal(2, Items(form).Length)
-            list.SelectedIndex = 0
+            Assert.Equal(3, Items(form).Length)
+            list.SelectedIndex = 2
             Press(form, "删除")
-            Assert.Equal({"2 1 1000"}, Items(form))
+            Assert.Equal({"1 1 1000", "2 1 1000"}, Items(form))
         End Using
     End Sub
 
@@ -156,6 +166,10 @@ Public Class JobTests
             Press(form, "运行")
             Assert.Equal("列表无数据，运行失败！", Status(form))
             Assert.Equal("15#{{4,500},{8,1500},{11,3000}}", output.Text)
+            Add(form, "0", "1拍")
+            Add(form, "1", "1拍")
+            Press(form, "运行")
+            Assert.Equal("15#{{4,1500}}", output.Text)
         End Using
     End Sub
 
