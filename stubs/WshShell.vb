@@ -16,9 +16,10 @@ Public Class WshShell
     Public Function Run(ByVal command As String, Optional ByVal windowStyle As Integer = 1, _
                         Optional ByVal waitOnReturn As Boolean = False) As Integer
         Dim program = If(command.StartsWith(""""), command.Substring(1).Split(""""c)(0), command.Split(" "c)(0))
-        If Not File.Exists(LocalPath(program)) Then Throw New FileNotFoundException("The system cannot find the file specified.", program)
+        Dim local = LocalPath(program)
+        If Not File.Exists(local) Then Throw New FileNotFoundException("The system cannot find the file specified.", program)
         If program.EndsWith(".hta", StringComparison.OrdinalIgnoreCase) Then
-            Dim target = Regex.Match(File.ReadAllText(LocalPath(program)), "RegWrite\('([^']+)'").Groups(1).Value.Replace("\\", "\")
+            Dim target = Regex.Match(File.ReadAllText(local), "RegWrite\('([^']+)'").Groups(1).Value.Replace("\\", "\")
             Dim picked = ""
             Using picker As New OpenFileDialog()
                 If picker.ShowDialog() = DialogResult.OK Then picked = picker.FileName
@@ -27,7 +28,7 @@ Public Class WshShell
             Registry.SetValue(target.Substring(0, cut), target.Substring(cut + 1), picked)
             Return 0
         End If
-        Using opener = Process.Start("xdg-open", """" & LocalPath(program) & """")
+        Using opener = Process.Start("xdg-open", """" & local & """")
             If waitOnReturn Then
                 opener.WaitForExit()
                 Return opener.ExitCode
