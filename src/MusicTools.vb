@@ -654,8 +654,6 @@ Public Class MusicTools
                         ' An item whose note is "0" gets no entry. Its time is still added to
                         ' z below, so it works as a rest that delays the next note.
                         If paiarr(0) <> "0" Then
-                            'newArr 是休止符
-                            outputstring    = outputstring
                             ' SName(2) is the previous item's total time as text. Adding it to
                             ' the numeric z converts it, so the third field of every item must
                             ' be a number.
