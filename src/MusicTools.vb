@@ -1,5 +1,5 @@
 Public Class MusicTools
-    Private pinaoArr
+    Private pianoArr
     Private clockArr
     Private btnStr
     Private selPaiStr
@@ -74,21 +74,21 @@ Public Class MusicTools
         ' Checking rbtn01 fires its handler, which also shows Panel4 and sets the key texts.
         rbtn01.Checked = True '默认调为钢琴
         '设置按钮内容
-        btn1.Text      = pinaoArr(0)
-        btn2.Text      = pinaoArr(1)
-        btn3.Text      = pinaoArr(2)
-        btn4.Text      = pinaoArr(3)
-        btn5.Text      = pinaoArr(4)
-        btn6.Text      = pinaoArr(5)
-        btn7.Text      = pinaoArr(6)
-        btn8.Text      = pinaoArr(7)
-        btn9.Text      = pinaoArr(8)
-        btn10.Text     = pinaoArr(9)
-        btn11.Text     = pinaoArr(10)
-        btn12.Text     = pinaoArr(11)
-        btn13.Text     = pinaoArr(12)
-        btn14.Text     = pinaoArr(13)
-        btn15.Text     = pinaoArr(14)
+        btn1.Text      = pianoArr(0)
+        btn2.Text      = pianoArr(1)
+        btn3.Text      = pianoArr(2)
+        btn4.Text      = pianoArr(3)
+        btn5.Text      = pianoArr(4)
+        btn6.Text      = pianoArr(5)
+        btn7.Text      = pianoArr(6)
+        btn8.Text      = pianoArr(7)
+        btn9.Text      = pianoArr(8)
+        btn10.Text     = pianoArr(9)
+        btn11.Text     = pianoArr(10)
+        btn12.Text     = pianoArr(11)
+        btn13.Text     = pianoArr(12)
+        btn14.Text     = pianoArr(13)
+        btn15.Text     = pianoArr(14)
     End Sub
     ''' <summary>
     ''' Removes the yellow highlight from every key and pad.
@@ -128,21 +128,21 @@ Public Class MusicTools
             Panel5.Visible = False
             Panel4.BringToFront()
             '设置按钮内容
-            btn1.Text      = pinaoArr(0)
-            btn2.Text      = pinaoArr(1)
-            btn3.Text      = pinaoArr(2)
-            btn4.Text      = pinaoArr(3)
-            btn5.Text      = pinaoArr(4)
-            btn6.Text      = pinaoArr(5)
-            btn7.Text      = pinaoArr(6)
-            btn8.Text      = pinaoArr(7)
-            btn9.Text      = pinaoArr(8)
-            btn10.Text     = pinaoArr(9)
-            btn11.Text     = pinaoArr(10)
-            btn12.Text     = pinaoArr(11)
-            btn13.Text     = pinaoArr(12)
-            btn14.Text     = pinaoArr(13)
-            btn15.Text     = pinaoArr(14)
+            btn1.Text      = pianoArr(0)
+            btn2.Text      = pianoArr(1)
+            btn3.Text      = pianoArr(2)
+            btn4.Text      = pianoArr(3)
+            btn5.Text      = pianoArr(4)
+            btn6.Text      = pianoArr(5)
+            btn7.Text      = pianoArr(6)
+            btn8.Text      = pianoArr(7)
+            btn9.Text      = pianoArr(8)
+            btn10.Text     = pianoArr(9)
+            btn11.Text     = pianoArr(10)
+            btn12.Text     = pianoArr(11)
+            btn13.Text     = pianoArr(12)
+            btn14.Text     = pianoArr(13)
+            btn15.Text     = pianoArr(14)
         End If
     End Sub
 
@@ -502,28 +502,28 @@ Public Class MusicTools
         Me.Height       = winMh
         ' Both arrays have 16 slots, but only 0 to 14 are filled and searched, matching btn1 to
         ' btn15.
-        pinaoArr        = New Object(0 To 15) {}
+        pianoArr        = New Object(0 To 15) {}
         '钢琴类型
         clockArr        = New Object(0 To 15) {}
         '编钟
         'Panel4是钢琴/编钟按钮面板
         Panel4.BringToFront()
         '索引:下标
-        pinaoArr(0)     = "L1"
-        pinaoArr(1)     = "L2"
-        pinaoArr(2)     = "L3"
-        pinaoArr(3)     = "L4"
-        pinaoArr(4)     = "L5"
-        pinaoArr(5)     = "L6"
-        pinaoArr(6)     = "L7"
-        pinaoArr(7)     = "1"
-        pinaoArr(8)     = "2"
-        pinaoArr(9)     = "3"
-        pinaoArr(10)    = "4"
-        pinaoArr(11)    = "5"
-        pinaoArr(12)    = "6"
-        pinaoArr(13)    = "7"
-        pinaoArr(14)    = "H1"
+        pianoArr(0)     = "L1"
+        pianoArr(1)     = "L2"
+        pianoArr(2)     = "L3"
+        pianoArr(3)     = "L4"
+        pianoArr(4)     = "L5"
+        pianoArr(5)     = "L6"
+        pianoArr(6)     = "L7"
+        pianoArr(7)     = "1"
+        pianoArr(8)     = "2"
+        pianoArr(9)     = "3"
+        pianoArr(10)    = "4"
+        pianoArr(11)    = "5"
+        pianoArr(12)    = "6"
+        pianoArr(13)    = "7"
+        pianoArr(14)    = "H1"
 
 
         clockArr(0)     = "L5"
@@ -541,7 +541,7 @@ Public Class MusicTools
         clockArr(12)    = "H3"
         clockArr(13)    = "H4"
         clockArr(14)    = "H5"
-        ' ini_UI reads pinaoArr, so it must run after the arrays are filled.
+        ' ini_UI reads pianoArr, so it must run after the arrays are filled.
         Call ini_UI()
     End Sub
     Private Sub btn_cancel_Click(ByVal sender As System.Object, _
@@ -592,9 +592,9 @@ Public Class MusicTools
                     If (rbtn01.Checked) Then
                         For j = 0 To 14
                             ' The emitted number is the 1-based position of the note in the
-                            ' active array. For example, "1" on the piano is pinaoArr(7) and
+                            ' active array. For example, "1" on the piano is pianoArr(7) and
                             ' gives 8, while "1" on the bell is clockArr(3) and gives 4.
-                            If paiarr(0) = pinaoArr(j) Then '得到休止符index
+                            If paiarr(0) = pianoArr(j) Then '得到休止符index
                                 newArr      = j + 1
                                 Exit For
                             End If
@@ -632,7 +632,7 @@ Public Class MusicTools
                     If i = 3 Then
                         If (rbtn01.Checked) Then
                             For j = 0 To 14
-                                If paiarr(0) = pinaoArr(j) Then
+                                If paiarr(0) = pianoArr(j) Then
                                     newArr = j + 1
                                     Exit For
                                 End If
