@@ -1,6 +1,6 @@
 Public Class MusicTools
     Private pianoArr
-    Private clockArr
+    Private bellArr
     Private btnStr
     Private selPaiStr
     Private InsertStr
@@ -155,21 +155,21 @@ Public Class MusicTools
             Panel5.Visible = False
             Panel4.BringToFront()
             '设置按钮内容
-            btn1.Text      = clockArr(0)
-            btn2.Text      = clockArr(1)
-            btn3.Text      = clockArr(2)
-            btn4.Text      = clockArr(3)
-            btn5.Text      = clockArr(4)
-            btn6.Text      = clockArr(5)
-            btn7.Text      = clockArr(6)
-            btn8.Text      = clockArr(7)
-            btn9.Text      = clockArr(8)
-            btn10.Text     = clockArr(9)
-            btn11.Text     = clockArr(10)
-            btn12.Text     = clockArr(11)
-            btn13.Text     = clockArr(12)
-            btn14.Text     = clockArr(13)
-            btn15.Text     = clockArr(14)
+            btn1.Text      = bellArr(0)
+            btn2.Text      = bellArr(1)
+            btn3.Text      = bellArr(2)
+            btn4.Text      = bellArr(3)
+            btn5.Text      = bellArr(4)
+            btn6.Text      = bellArr(5)
+            btn7.Text      = bellArr(6)
+            btn8.Text      = bellArr(7)
+            btn9.Text      = bellArr(8)
+            btn10.Text     = bellArr(9)
+            btn11.Text     = bellArr(10)
+            btn12.Text     = bellArr(11)
+            btn13.Text     = bellArr(12)
+            btn14.Text     = bellArr(13)
+            btn15.Text     = bellArr(14)
         End If
     End Sub
 
@@ -504,7 +504,7 @@ Public Class MusicTools
         ' btn15.
         pianoArr        = New Object(0 To 15) {}
         '钢琴类型
-        clockArr        = New Object(0 To 15) {}
+        bellArr         = New Object(0 To 15) {}
         '编钟
         'Panel4是钢琴/编钟按钮面板
         Panel4.BringToFront()
@@ -526,21 +526,21 @@ Public Class MusicTools
         pianoArr(14)    = "H1"
 
 
-        clockArr(0)     = "L5"
-        clockArr(1)     = "L6"
-        clockArr(2)     = "L7"
-        clockArr(3)     = "1"
-        clockArr(4)     = "2"
-        clockArr(5)     = "3"
-        clockArr(6)     = "4"
-        clockArr(7)     = "5"
-        clockArr(8)     = "6"
-        clockArr(9)     = "7"
-        clockArr(10)    = "H1"
-        clockArr(11)    = "H2"
-        clockArr(12)    = "H3"
-        clockArr(13)    = "H4"
-        clockArr(14)    = "H5"
+        bellArr(0)      = "L5"
+        bellArr(1)      = "L6"
+        bellArr(2)      = "L7"
+        bellArr(3)      = "1"
+        bellArr(4)      = "2"
+        bellArr(5)      = "3"
+        bellArr(6)      = "4"
+        bellArr(7)      = "5"
+        bellArr(8)      = "6"
+        bellArr(9)      = "7"
+        bellArr(10)     = "H1"
+        bellArr(11)     = "H2"
+        bellArr(12)     = "H3"
+        bellArr(13)     = "H4"
+        bellArr(14)     = "H5"
         ' ini_UI reads pianoArr, so it must run after the arrays are filled.
         Call ini_UI()
     End Sub
@@ -593,7 +593,7 @@ Public Class MusicTools
                         For j = 0 To 14
                             ' The emitted number is the 1-based position of the note in the
                             ' active array. For example, "1" on the piano is pianoArr(7) and
-                            ' gives 8, while "1" on the bell is clockArr(3) and gives 4.
+                            ' gives 8, while "1" on the bell is bellArr(3) and gives 4.
                             If paiarr(0) = pianoArr(j) Then '得到休止符index
                                 newArr      = j + 1
                                 Exit For
@@ -601,7 +601,7 @@ Public Class MusicTools
                         Next j
                     ElseIf (rbtn02.Checked) Then
                         For j = 0 To 14
-                            If paiarr(0) = clockArr(j) Then
+                            If paiarr(0) = bellArr(j) Then
                                 newArr = j + 1
                                 Exit For
                             End If
@@ -640,7 +640,7 @@ Public Class MusicTools
                         End If
                         If (rbtn02.Checked) Then
                             For j = 0 To 14
-                                If paiarr(0) = clockArr(j) Then
+                                If paiarr(0) = bellArr(j) Then
                                     newArr = j + 1
                                     Exit For
                                 End If
