@@ -57,7 +57,7 @@ Public Class MusicTools
         Panel3.Enabled = False
         Panel4.Enabled = True
         btn_ok.Enabled = False
-        Call resetBtnAbkcolor()
+        Call resetBtnBackColor()
         editmode       = 0
         dynstatus.Text = ""
         onlinestatus.Text = ""
@@ -93,7 +93,7 @@ Public Class MusicTools
     ''' <summary>
     ''' Removes the yellow highlight from every key and pad.
     ''' </summary>
-    Sub resetBtnAbkcolor()
+    Sub resetBtnBackColor()
         btn0.BackColor = Color.Gainsboro
         btn1.BackColor = Color.Gainsboro
         btn2.BackColor = Color.Gainsboro
@@ -325,7 +325,7 @@ Public Class MusicTools
             If rbtn03.Checked Then
                 Panel5.Enabled    = True
             End If
-            Call resetBtnAbkcolor()
+            Call resetBtnBackColor()
         End If
     End Sub
     Private Sub btn2_Click(ByVal sender As System.Object, _
@@ -561,14 +561,14 @@ Public Class MusicTools
         ' Cancel also ends an edit begun by btn_edit, so the next note is added again.
         editmode        = 0
         displayinput.Enabled = True
-        Call resetBtnAbkcolor()
+        Call resetBtnBackColor()
     End Sub
     '运行 （生成的编码既：已选阵列编号 + 长度用拍拆分） 编码1
     Private Sub AutoRun_Click(ByVal sender As System.Object, _
                               ByVal e As System.EventArgs) _
                               Handles AutoRun.Click
 
-        Call resetBtnAbkcolor()
+        Call resetBtnBackColor()
         ' An empty list only produces a status message, and the output box keeps its old text.
         If displayinput.Items.Count = 0 Then
             dynstatus.Text = "列表无数据，运行失败！"
