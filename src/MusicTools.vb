@@ -577,7 +577,7 @@ Public Class MusicTools
             'outputstring定义为无类型，下方if的第一个为空不添加,
             '从第2个开始需添加","分隔听音乐片段
             outputstring = ""
-            Dim y, z, SName, displayname, paistr, paiarr, i, j, newArr
+            Dim y, z, SName, displayname, paistr, paiarr, i, j, keyNumber
 
             z               = 0          '定义长度值0，用于叠加经过每个新音符的运行长度
             '取索引0的内容，检查并输出休止符
@@ -595,24 +595,24 @@ Public Class MusicTools
                             ' active array. For example, "1" on the piano is pianoArr(7) and
                             ' gives 8, while "1" on the bell is bellArr(3) and gives 4.
                             If paiarr(0) = pianoArr(j) Then '得到休止符index
-                                newArr      = j + 1
+                                keyNumber   = j + 1
                                 Exit For
                             End If
                         Next j
                     ElseIf (rbtn02.Checked) Then
                         For j = 0 To 14
                             If paiarr(0) = bellArr(j) Then
-                                newArr = j + 1
+                                keyNumber = j + 1
                                 Exit For
                             End If
                         Next j
                     Else
-                        newArr = paiarr(0)
+                        keyNumber = paiarr(0)
                     End If
                     ' The first item always starts at 500, and z begins there so that later
                     ' start times build on it. A first item "0" is a rest, as in the loop below:
                     ' it gets no entry.
-                    paistr          = "{" & newArr & "," & "500" & "}"    '先是休止符的代码
+                    paistr          = "{" & keyNumber & "," & "500" & "}"    '先是休止符的代码
                     If paiarr(0) <> "0" Then
                         If outputstring = "" Then
                             outputstring    = outputstring & paistr
@@ -633,7 +633,7 @@ Public Class MusicTools
                         If (rbtn01.Checked) Then
                             For j = 0 To 14
                                 If paiarr(0) = pianoArr(j) Then
-                                    newArr = j + 1
+                                    keyNumber = j + 1
                                     Exit For
                                 End If
                             Next j
@@ -641,13 +641,13 @@ Public Class MusicTools
                         If (rbtn02.Checked) Then
                             For j = 0 To 14
                                 If paiarr(0) = bellArr(j) Then
-                                    newArr = j + 1
+                                    keyNumber = j + 1
                                     Exit For
                                 End If
                             Next j
                         End If
                         If (rbtn03.Checked) Then
-                            newArr = paiarr(0)
+                            keyNumber = paiarr(0)
                         End If
                         '前一项的，拆成3元素一组的
                         SName           = Split(displayinput.GetItemText(displayinput.Items(y - 1)), " ")
@@ -657,7 +657,7 @@ Public Class MusicTools
                             ' SName(2) is the previous item's total time as text. Adding it to
                             ' the numeric z converts it, so the third field of every item must
                             ' be a number.
-                            paistr          = "{" & newArr & "," & (SName(2) + z) & "}"
+                            paistr          = "{" & keyNumber & "," & (SName(2) + z) & "}"
                             If outputstring = "" Then
                                 outputstring = outputstring & paistr
                             Else
@@ -665,7 +665,7 @@ Public Class MusicTools
                             End If
                         End If
 
-                        'newArr是本拍
+                        'keyNumber是本拍
                         z               = z + SName(2)
                     End If
                 End If
