@@ -577,7 +577,7 @@ Public Class MusicTools
             'outputstring定义为无类型，下方if的第一个为空不添加,
             '从第2个开始需添加","分隔听音乐片段
             outputstring = ""
-            Dim y, z, SName, displayname, paistr, paiarr, i, j, keyNumber
+            Dim y, z, prevFields, displayname, paistr, paiarr, i, j, keyNumber
 
             z               = 0          '定义长度值0，用于叠加经过每个新音符的运行长度
             '取索引0的内容，检查并输出休止符
@@ -650,14 +650,14 @@ Public Class MusicTools
                             keyNumber = paiarr(0)
                         End If
                         '前一项的，拆成3元素一组的
-                        SName           = Split(displayinput.GetItemText(displayinput.Items(y - 1)), " ")
+                        prevFields      = Split(displayinput.GetItemText(displayinput.Items(y - 1)), " ")
                         ' An item whose note is "0" gets no entry. Its time is still added to
                         ' z below, so it works as a rest that delays the next note.
                         If paiarr(0) <> "0" Then
-                            ' SName(2) is the previous item's total time as text. Adding it to
+                            ' prevFields(2) is the previous item's total time as text. Adding it to
                             ' the numeric z converts it, so the third field of every item must
                             ' be a number.
-                            paistr          = "{" & keyNumber & "," & (SName(2) + z) & "}"
+                            paistr          = "{" & keyNumber & "," & (prevFields(2) + z) & "}"
                             If outputstring = "" Then
                                 outputstring = outputstring & paistr
                             Else
@@ -666,7 +666,7 @@ Public Class MusicTools
                         End If
 
                         'keyNumber是本拍
-                        z               = z + SName(2)
+                        z               = z + prevFields(2)
                     End If
                 End If
             Next y
