@@ -741,7 +741,7 @@ Public Class MusicTools
         ' Reads lines of the form "note beats", such as "5 1+1/2", and adds "note beats total"
         ' items. With a beat of 1000 that line becomes "5 1+1/2 1500". Totals come from the
         ' current beat length, not from the file.
-        Dim txtStr, strArr, paiarr, timelen, tempArr, FSO, x, i, t, clen, paiArr2, file, len
+        Dim txtStr, fileText, paiarr, lineCount, lines, FSO, x, i, t, clen, paiArr2, file, len
         Dim linetime As Object = 0
         file = BrowseForFile()
         If file <> "" Then
@@ -750,21 +750,21 @@ Public Class MusicTools
                 displayinput.Items.Clear()
                 FSO = CreateObject("scripting.filesystemobject")
                 txtStr = FSO.opentextfile(file, 1)
-                strArr = txtStr.readall
+                fileText = txtStr.readall
                 txtStr.close()
                 txtStr = Nothing
                 FSO = Nothing
                 '文本内容放在1维数组，先去处理0下标的值
-                tempArr = Split(strArr, vbLf)
+                lines = Split(fileText, vbLf)
                 '第一个Crlf要作为下标0，所以ubound+1才是正确的
-                timelen = UBound(tempArr) - LBound(tempArr) + 1
+                lineCount = UBound(lines) - LBound(lines) + 1
 
                 ' Lines are split on LF and any CR is removed below, so both LF and CRLF files
                 ' load. Empty lines are skipped.
-                For x = 0 To timelen - 1
-                    If tempArr(x) <> "" Then
-                        tempArr(x) = Replace(tempArr(x), vbCr, "")
-                        paiarr = Split(tempArr(x), " ")
+                For x = 0 To lineCount - 1
+                    If lines(x) <> "" Then
+                        lines(x) = Replace(lines(x), vbCr, "")
+                        paiarr = Split(lines(x), " ")
                         clen = UBound(paiarr) - LBound(paiarr) + 1
                         ' Lines with anything other than exactly two space-separated fields are
                         ' skipped.
@@ -793,7 +793,7 @@ Public Class MusicTools
                                 End Select
                                 linetime = usrPai * t + linetime
                             Next i
-                            displayinput.Items.Add(tempArr(x) & " " & linetime) '写入列表
+                            displayinput.Items.Add(lines(x) & " " & linetime) '写入列表
                             ' linetime adds up the beat parts of one line, so it must start from 0
                             ' for the next line.
                             linetime = 0 '计数器归0
