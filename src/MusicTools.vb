@@ -301,9 +301,9 @@ Public Class MusicTools
             If editmode = 1 Then
                 ' The index is taken before RemoveAt, because removing the item changes
                 ' SelectedIndex.
-                Dim temp = displayinput.SelectedIndex
-                displayinput.Items.RemoveAt(temp)
-                displayinput.Items.Insert(temp, InsertStr) '除了在最后添加，还可以添加到指定行，倒数第二行是count-2
+                Dim index = displayinput.SelectedIndex
+                displayinput.Items.RemoveAt(index)
+                displayinput.Items.Insert(index, InsertStr) '除了在最后添加，还可以添加到指定行，倒数第二行是count-2
                 editmode = 0    '编辑模式关闭，如果下次是新加则改为0
                 displayinput.Enabled = True
             End If
