@@ -741,7 +741,7 @@ Public Class MusicTools
         ' Reads lines of the form "note beats", such as "5 1+1/2", and adds "note beats total"
         ' items. With a beat of 1000 that line becomes "5 1+1/2 1500". Totals come from the
         ' current beat length, not from the file.
-        Dim txtStr, fileText, paiarr, lineCount, lines, FSO, x, i, t, clen, paiArr2, file, len
+        Dim txtStr, fileText, paiarr, lineCount, lines, FSO, x, i, t, clen, beatParts, file, len
         Dim linetime As Object = 0
         file = BrowseForFile()
         If file <> "" Then
@@ -769,12 +769,12 @@ Public Class MusicTools
                         ' Lines with anything other than exactly two space-separated fields are
                         ' skipped.
                         If clen = 2 Then
-                            '分割+号及对应的塞到paiarr2
-                            paiArr2 = Split(paiarr(1), "+")
-                            len = UBound(paiArr2) - LBound(paiArr2) + 1
+                            '分割+号及对应的塞到beatParts
+                            beatParts = Split(paiarr(1), "+")
+                            len = UBound(beatParts) - LBound(beatParts) + 1
                             For i = 0 To len - 1
                                 '如果是1拍
-                                Select Case paiArr2(i)
+                                Select Case beatParts(i)
                                     Case "1"
                                         t = 1
                                     Case "1/2"
